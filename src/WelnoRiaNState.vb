@@ -1,0 +1,9 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Expanded is the zero member, so unset fields default to Expanded.
+''' </summary>
+Public Enum WelnoRiaNState
+    Expanded
+    Collapsed
+End Enum
