@@ -6,7 +6,7 @@ Imports System.ComponentModel
 ''' <summary>
 ''' Shows an entry as one string; the base class lets the grid expand it.
 ''' </summary>
-Friend Class WelnoRiaNConverter
+Friend Class EntryConverter
     Inherits ExpandableObjectConverter
 
     ' Methods
@@ -19,7 +19,7 @@ Friend Class WelnoRiaNConverter
 
     Public Overrides Function ConvertTo(context As ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object, destType As Type) As Object
         If (destType Is GetType(String)) Then
-            Dim ValueTLN As WelnoRiaN = CType(value, WelnoRiaN)
+            Dim ValueTLN As Entry = CType(value, Entry)
             ' VB treats Nothing as "", so a missing description also yields the bare text;
             ' Text "A", Description "B" gives "A (B)".
             If ValueTLN.Description <> "" Then

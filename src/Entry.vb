@@ -4,8 +4,8 @@ Option Explicit On
 ''' <summary>
 ''' One collection entry: a text, which labels its grid row, and a description.
 ''' </summary>
-<TypeConverter(GetType(WelnoRiaNConverter))>
-Public Class WelnoRiaN
+<TypeConverter(GetType(EntryConverter))>
+Public Class Entry
 
     ' Properties
     Public Property Text As String

@@ -4,15 +4,15 @@ Option Explicit On
 ''' <summary>
 ''' A list of entries that a PropertyGrid shows as one row per entry.
 ''' </summary>
-Public Class WelnoRiaNCollection
-    Inherits Collection(Of WelnoRiaN)
+Public Class EntryCollection
+    Inherits Collection(Of Entry)
     Implements ICustomTypeDescriptor
 
     ' Methods
     Public Function GetProperties() As PropertyDescriptorCollection Implements ICustomTypeDescriptor.GetProperties
         Dim Rows As New PropertyDescriptorCollection(Nothing)
         For Index As Integer = 0 To Count - 1
-            Rows.Add(New WelnoRiaNPropertyDescriptor(Me, Index))
+            Rows.Add(New EntryPropertyDescriptor(Me, Index))
         Next
         Return Rows
     End Function

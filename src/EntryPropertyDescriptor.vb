@@ -5,15 +5,15 @@ Imports System.ComponentModel
 ''' <summary>
 ''' Exposes one collection entry as a grid row, located by its position.
 ''' </summary>
-Public Class WelnoRiaNPropertyDescriptor
+Public Class EntryPropertyDescriptor
     Inherits PropertyDescriptor
 
     ' Fields
-    Private _Collection As WelnoRiaNCollection = Nothing
+    Private _Collection As EntryCollection = Nothing
     Private _Index As Integer = -1
 
     ' Methods
-    Public Sub New(Collection As WelnoRiaNCollection, Index As Integer)
+    Public Sub New(Collection As EntryCollection, Index As Integer)
         ' Names use the index, e.g. "#2" for index 2, so entries with equal text still get
         ' distinct names.
         MyBase.New("#" & Index.ToString, Nothing)
