@@ -19,12 +19,12 @@ Friend Class EntryConverter
 
     Public Overrides Function ConvertTo(context As ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object, destType As Type) As Object
         If (destType Is GetType(String)) Then
-            Dim ValueTLN As Entry = CType(value, Entry)
+            Dim ValueEntry As Entry = CType(value, Entry)
             ' VB treats Nothing as "", so a missing description also yields the bare text;
             ' Text "A", Description "B" gives "A (B)".
-            If ValueTLN.Description <> "" Then
-                Return ValueTLN.Text & " (" & ValueTLN.Description & ")"
-            Else : Return ValueTLN.Text
+            If ValueEntry.Description <> "" Then
+                Return ValueEntry.Text & " (" & ValueEntry.Description & ")"
+            Else : Return ValueEntry.Text
             End If
         End If
         Return MyBase.ConvertTo(context, culture, value, destType)
